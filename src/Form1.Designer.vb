@@ -62,6 +62,7 @@ Partial Class Form1
         Me.btn_SentStr = New System.Windows.Forms.Button()
         Me.rtb_Log = New System.Windows.Forms.RichTextBox()
         Me.btn_ClrLog = New System.Windows.Forms.Button()
+        Me.chk_AutoReply = New System.Windows.Forms.CheckBox()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
         Me.tb_SendData = New System.Windows.Forms.TextBox()
@@ -538,6 +539,19 @@ Partial Class Form1
         Me.btn_ClrLog.Text = "Clear"
         Me.btn_ClrLog.UseVisualStyleBackColor = True
         '
+        'chk_AutoReply
+        '
+        Me.chk_AutoReply.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.chk_AutoReply.AutoSize = True
+        Me.chk_AutoReply.Checked = My.MySettings.Default.CHK_AUTOREPLY
+        Me.chk_AutoReply.DataBindings.Add(New System.Windows.Forms.Binding("Checked", My.MySettings.Default, "CHK_AUTOREPLY", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+        Me.chk_AutoReply.Location = New System.Drawing.Point(140, 438)
+        Me.chk_AutoReply.Name = "chk_AutoReply"
+        Me.chk_AutoReply.Size = New System.Drawing.Size(84, 16)
+        Me.chk_AutoReply.TabIndex = 7
+        Me.chk_AutoReply.Text = "Auto Reply"
+        Me.chk_AutoReply.UseVisualStyleBackColor = True
+        '
         'Panel2
         '
         Me.Panel2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
@@ -561,6 +575,7 @@ Partial Class Form1
         Me.SplitContainer1.Panel1.Controls.Add(Me.Panel1)
         Me.SplitContainer1.Panel1.Controls.Add(Me.rtb_Log)
         Me.SplitContainer1.Panel1.Controls.Add(Me.btn_ClrLog)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.chk_AutoReply)
         Me.SplitContainer1.Panel1.Controls.Add(Me.bt_SendData)
         Me.SplitContainer1.Panel1.Controls.Add(Me.tb_SendData)
         '
@@ -631,6 +646,7 @@ Partial Class Form1
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents rtb_Log As System.Windows.Forms.RichTextBox
     Friend WithEvents btn_ClrLog As System.Windows.Forms.Button
+    Friend WithEvents chk_AutoReply As System.Windows.Forms.CheckBox
     Friend WithEvents btn_SentStr As System.Windows.Forms.Button
     Friend WithEvents tb_sent_text As System.Windows.Forms.TextBox
     Friend WithEvents btn_Read_ADD As System.Windows.Forms.Button

@@ -568,9 +568,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Drops any half-parsed frame so parsing restarts from fresh data.
+    ''' Switches auto reply, and drops any half-parsed frame so parsing restarts from fresh data.
     ''' </summary>
-    Private Sub chk_AutoReply_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub chk_AutoReply_CheckedChanged(sender As Object, e As EventArgs) Handles chk_AutoReply.CheckedChanged
+        g_CheckAutoReply = chk_AutoReply.Checked
         g_Str_Rcvd_Thread = ""
     End Sub
 
