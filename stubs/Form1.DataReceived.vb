@@ -10,6 +10,11 @@ Partial Class Form1
                     Try
                         If MSCOMM1.IsOpen AndAlso MSCOMM1.BytesToRead > 0 Then
                             MSCOMM1_DataReceived(MSCOMM1, Nothing)
+                            ' Mono's ReadExisting waits while there is nothing to read, so the worker
+                            ' takes this signal and reads before the next look.
+                            Do While evt_ThreadRcvd.WaitOne(0)
+                                Threading.Thread.Sleep(1)
+                            Loop
                         End If
                     Catch ex As Exception
                         ' The port was closed in the middle of the look.
