@@ -71,17 +71,22 @@ Public Class ProgramTests
     Sub Closing_KeepsPortAndAutoReplyForTheNextStart()
         Dim Home As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         Dim Program As Process = StartProgram(Home)
-        Xdotool("mousemove --window " & Window("^Port :$") & " 110 5 click 1 type " & PortPair.PortName)
-        Xdotool("mousemove --window " & Window("^Auto Reply$") & " 5 5 click 1")
-        CloseWindow(Window("Bulid"))
-        Assert.True(Program.WaitForExit(10000))
-        Program = StartProgram(Home)
-        Xdotool("mousemove --window " & Window("^Open$") & " 10 10 click 1")
-        Xdotool("mousemove --window " & Window("^Get Version$") & " 10 10 click 1")
-        Assert.Equal("=807:" & vbCrLf, Pair.Read(vbLf))
-        Pair.Device.Write("=807:V1" & vbCrLf)
-        Assert.Equal("#807:" & vbCrLf, Pair.Read(vbLf))
-        CloseWindow(Window("Bulid"))
-        Assert.True(Program.WaitForExit(10000))
+        Try
+            Xdotool("mousemove --window " & Window("^Port :$") & " 110 5 click 1 type " & PortPair.PortName)
+            Xdotool("mousemove --window " & Window("^Auto Reply$") & " 5 5 click 1")
+            CloseWindow(Window("Bulid"))
+            Assert.True(Program.WaitForExit(10000))
+            Program = StartProgram(Home)
+            Xdotool("mousemove --window " & Window("^Open$") & " 10 10 click 1")
+            Xdotool("mousemove --window " & Window("^Get Version$") & " 10 10 click 1")
+            Assert.Equal("=807:" & vbCrLf, Pair.Read(vbLf))
+            Pair.Device.Write("=807:V1" & vbCrLf)
+            Assert.Equal("#807:" & vbCrLf, Pair.Read(vbLf))
+            CloseWindow(Window("Bulid"))
+            Assert.True(Program.WaitForExit(10000))
+        Finally
+            ' A program left running after a failure would keep the runner's output open.
+            If Not Program.HasExited Then Program.Kill()
+        End Try
     End Sub
 End Class
