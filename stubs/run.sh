@@ -14,7 +14,7 @@ dotnet build -nologo -v q src/LC2000Debugger.vbproj
 dotnet build -nologo -v q stubs/device/Device.vbproj
 mkdir -p stubs/bin
 gcc -shared -fPIC -O2 -o stubs/bin/ptyshim.so stubs/ptyshim.c -ldl
-socat pty,raw,echo=0,link="$PORT" EXEC:"mono $PWD/stubs/device/bin/Device.exe $PEER" &
+socat pty,raw,echo=0,link="$PORT" EXEC:"mono $PWD/stubs/device/bin/Device.exe${PEER:+ $PEER}" &
 SOCAT=$!
 trap 'kill $SOCAT 2>/dev/null' EXIT
 while [ ! -L "$PORT" ]; do sleep 0.1; done
