@@ -37,10 +37,10 @@ Public Class Form1Tests
     End Sub
 
     ''' <summary>
-    ''' The log's lines without their timestamps, once Count of them are there or two seconds
-    ''' have passed.
+    ''' The log's lines without their timestamps, once Count of them are there and half a second
+    ''' has passed, so that a line logged twice shows; at most two seconds.
     ''' </summary>
-    Function Log(Optional ByVal Count As Integer = 0) As List(Of String)
+    Function Log(ByVal Count As Integer) As List(Of String)
         Dim Lines As List(Of String)
         Dim Until As Date = Now.AddSeconds(2)
         Do
