@@ -518,10 +518,10 @@ Public Class Form1
                             End If
                             Index_of_ACK = Mid(StrTemp, 2, 3)
                             StrRcvdLine = Strings.Left(StrTemp, Idx1 + 1)
-                            ' The frame is logged here, so this stops the quiet-time flush from
-                            ' logging the same text again.
-                            g_RecvValid = False
-                            g_Str_Rcvd = ""
+                            ' The frame is logged here, so only the text after it is left for the
+                            ' quiet-time flush, which then fires only if there is some.
+                            g_Str_Rcvd = Mid(StrTemp, Idx1 + 2)
+                            g_RecvValid = (g_Str_Rcvd.Length > 0)
                             Add_Record(RECORD_TYPE.RECV, StrRcvdLine)
                             ' The acknowledgement echoes the three-digit code. For example,
                             ' "=805:" gives "#805:" plus CRLF.

@@ -169,6 +169,7 @@ Public Class Form1Tests
     <InlineData("=807:AB|CD" & vbCrLf, "Recv: =807:ABCD|ACK: #807:")>
     <InlineData("xy=807:A" & vbCrLf, "Recv: xy|Recv: =807:A|ACK: #807:")>
     <InlineData("hello" & vbCrLf, "Recv: hello")>
+    <InlineData("=807:A" & vbCrLf & "hello" & vbCrLf, "Recv: =807:A|ACK: #807:|Recv: hello")>
     Sub AutoReply_CutsFrames(ByVal Written As String, ByVal Logged As String)
         OpenPort()
         Ctl(Of CheckBox)("chk_AutoReply").Checked = True
