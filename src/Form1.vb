@@ -441,6 +441,8 @@ Public Class Form1
         Dim StrReceived As String = MSCOMM1.ReadExisting
         g_Str_Rcvd &= StrReceived
         g_Str_Rcvd_Thread &= StrReceived
+        ' The worker may have cleared g_RecvValid after the event had set it for this text.
+        If (StrReceived.Length > 0) Then g_RecvValid = True
 
 
     End Sub
