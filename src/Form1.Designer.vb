@@ -593,7 +593,7 @@ Partial Class Form1
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tb_SendData.Font = New System.Drawing.Font("宋体", 12.0!)
         Me.tb_SendData.Location = New System.Drawing.Point(12, 62)
-        Me.tb_SendData.MaxLength = MAX_PAKCET_SIZE
+        Me.tb_SendData.MaxLength = MAX_PACKET_SIZE
         Me.tb_SendData.Name = "tb_SendData"
         Me.tb_SendData.Size = New System.Drawing.Size(452, 26)
         Me.tb_SendData.TabIndex = 0

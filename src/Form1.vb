@@ -16,7 +16,7 @@ Public Class Form1
     Dim g_RecvTick As Integer = 0
     Dim g_RecvValid As Boolean = False
     Dim g_RecvTimeout As Integer = 100
-    Const MAX_PAKCET_SIZE As Integer = 240
+    Const MAX_PACKET_SIZE As Integer = 240
     Dim g_ThreadRecv As System.Threading.Thread = Nothing
     Dim evt_ThreadStarted As New ManualResetEvent(False)
     Dim evt_ThreadExited As New ManualResetEvent(False)  'Set at the end of the thread's function 
@@ -108,9 +108,9 @@ Public Class Form1
                 MSCOMM1.Open()
                 MSCOMM1.DiscardInBuffer()
                 ' At about 10 bit times per character, 10000 / baud is ms per character. The wait
-                ' covers 240 characters plus 10 ms. At 9600 baud that is 250 + 10 = 260 ms. At
-                ' 115200 baud it is about 31 ms, which is raised to 100.
-                g_RecvTimeout = ((10000 / CDbl(comboBardRate.Text) * 240) + 10)
+                ' covers a full packet of 240 characters plus 10 ms. At 9600 baud that is 250 + 10 =
+                ' 260 ms. At 115200 baud it is about 31 ms, which is raised to 100.
+                g_RecvTimeout = ((10000 / CDbl(comboBardRate.Text) * MAX_PACKET_SIZE) + 10)
                 If (g_RecvTimeout < 100) Then
                     g_RecvTimeout = 100
                 End If
