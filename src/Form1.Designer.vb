@@ -26,7 +26,7 @@ Partial Class Form1
         Me.SS1 = New System.Windows.Forms.StatusStrip()
         Me.PB1 = New System.Windows.Forms.ToolStripProgressBar()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.comboBardRate = New System.Windows.Forms.ComboBox()
+        Me.comboBaudRate = New System.Windows.Forms.ComboBox()
         Me.comboPort = New System.Windows.Forms.ComboBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -102,7 +102,7 @@ Partial Class Form1
         'Panel1
         '
         Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.Panel1.Controls.Add(Me.comboBardRate)
+        Me.Panel1.Controls.Add(Me.comboBaudRate)
         Me.Panel1.Controls.Add(Me.comboPort)
         Me.Panel1.Controls.Add(Me.Label2)
         Me.Panel1.Controls.Add(Me.Label1)
@@ -112,16 +112,16 @@ Partial Class Form1
         Me.Panel1.Size = New System.Drawing.Size(281, 53)
         Me.Panel1.TabIndex = 1
         '
-        'comboBardRate
+        'comboBaudRate
         '
-        Me.comboBardRate.Font = New System.Drawing.Font("Arial", 9.0!)
-        Me.comboBardRate.FormattingEnabled = True
-        Me.comboBardRate.Items.AddRange(New Object() {"2400", "4800", "9600", "14400", "19200", "38400", "56000", "57600", "115200", "128000", "256000", "512000"})
-        Me.comboBardRate.Location = New System.Drawing.Point(87, 25)
-        Me.comboBardRate.Name = "comboBardRate"
-        Me.comboBardRate.Size = New System.Drawing.Size(81, 23)
-        Me.comboBardRate.TabIndex = 2
-        Me.comboBardRate.Text = "9600"
+        Me.comboBaudRate.Font = New System.Drawing.Font("Arial", 9.0!)
+        Me.comboBaudRate.FormattingEnabled = True
+        Me.comboBaudRate.Items.AddRange(New Object() {"2400", "4800", "9600", "14400", "19200", "38400", "56000", "57600", "115200", "128000", "256000", "512000"})
+        Me.comboBaudRate.Location = New System.Drawing.Point(87, 25)
+        Me.comboBaudRate.Name = "comboBaudRate"
+        Me.comboBaudRate.Size = New System.Drawing.Size(81, 23)
+        Me.comboBaudRate.TabIndex = 2
+        Me.comboBaudRate.Text = "9600"
         '
         'comboPort
         '
@@ -640,7 +640,7 @@ Partial Class Form1
     Friend WithEvents comboPort As System.Windows.Forms.ComboBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents MSCOMM1 As System.IO.Ports.SerialPort
-    Friend WithEvents comboBardRate As System.Windows.Forms.ComboBox
+    Friend WithEvents comboBaudRate As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage

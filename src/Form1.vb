@@ -104,13 +104,13 @@ Public Class Form1
             Else
 
                 MSCOMM1.PortName = comboPort.Text
-                MSCOMM1.BaudRate = comboBardRate.Text
+                MSCOMM1.BaudRate = comboBaudRate.Text
                 MSCOMM1.Open()
                 MSCOMM1.DiscardInBuffer()
                 ' At about 10 bit times per character, 10000 / baud is ms per character. The wait
                 ' covers a full packet of 240 characters plus 10 ms. At 9600 baud that is 250 + 10 =
                 ' 260 ms. At 115200 baud it is about 31 ms, which is raised to 100.
-                g_RecvTimeout = ((10000 / CDbl(comboBardRate.Text) * MAX_PACKET_SIZE) + 10)
+                g_RecvTimeout = ((10000 / CDbl(comboBaudRate.Text) * MAX_PACKET_SIZE) + 10)
                 If (g_RecvTimeout < 100) Then
                     g_RecvTimeout = 100
                 End If
