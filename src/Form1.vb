@@ -117,7 +117,7 @@ Public Class Form1
             End If
             UpdateCommPortStatus()
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Information + vbOKOnly, "Warning!")
+            MsgBox(ex.Message, MsgBoxStyle.Information + vbOKOnly, "Warning!")
 
         End Try
     End Sub
@@ -139,7 +139,7 @@ Public Class Form1
             Dim Str As String = ""
             Dim Color As Color = Color.Black
             Dim NowTime As Date = Now
-            Str = "" & NowTime.Minute.ToString("D02") & ":" & NowTime.Second.ToString("D02") & ":" & NowTime.Millisecond.ToString("D03")
+            Str = NowTime.Minute.ToString("D02") & ":" & NowTime.Second.ToString("D02") & ":" & NowTime.Millisecond.ToString("D03")
             Select Case (Type)
                 Case RECORD_TYPE.SEND
                     Str &= " Send: "
@@ -211,7 +211,7 @@ Public Class Form1
             Add_Record(RECORD_TYPE.SEND, StrSend)
 
         Catch ex As Exception
-            MsgBox(ex.Message.ToString, MsgBoxStyle.Information + vbOKOnly, "Warning!")
+            MsgBox(ex.Message, MsgBoxStyle.Information + vbOKOnly, "Warning!")
 
         End Try
     End Sub
@@ -452,7 +452,6 @@ Public Class Form1
     ''' serial port's event only signals it, and all reading and parsing happens here.
     ''' </summary>
     Private Sub RecvThreadProc()
-        Dim j As Integer
         Dim StrSend As String = ""
         Dim Idx1 As Integer = -1
         Dim StrTemp As String = ""
