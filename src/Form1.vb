@@ -455,7 +455,7 @@ Public Class Form1
         Dim StrSend As String = ""
         Dim Idx1 As Integer = -1
         Dim StrTemp As String = ""
-        Dim ndx As Integer = 0
+        Dim LenTemp As Integer = 0
         Dim DelayTick As Integer = 0
         Dim Index_of_ACK As String = ""
         Dim StrRcvdLine As String = ""
@@ -500,10 +500,10 @@ Public Class Form1
 
             If (g_CheckAutoReply) Then
                 StrTemp = g_Str_Rcvd_Thread
-                ndx = StrTemp.Length
+                LenTemp = StrTemp.Length
                 ' Frames look like "=NNN:payload" followed by CRLF. Fewer than 7 characters cannot
                 ' hold a header plus CRLF, so they stay in g_Str_Rcvd_Thread for the next pass.
-                While ndx >= 7
+                While LenTemp >= 7
                     FreeRcvd = False
                     If StrTemp.ElementAt(0) = "=" AndAlso StrTemp.ElementAt(4) = ":" Then
 
@@ -537,7 +537,7 @@ Public Class Form1
                                 StrRcvdProxy = ""
                             End If
                             StrTemp = Mid(StrTemp, Idx1 + 2)
-                        ElseIf ndx < 247 Then
+                        ElseIf LenTemp < 247 Then
                             FreeRcvd = True
                         Else
                             Add_Record(RECORD_TYPE.RECV, StrTemp)
@@ -551,7 +551,7 @@ Public Class Form1
 
                     End If
 
-                    ndx = StrTemp.Length
+                    LenTemp = StrTemp.Length
                     If FreeRcvd Then
                         Exit While
                     End If
